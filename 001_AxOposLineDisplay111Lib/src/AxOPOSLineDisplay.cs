@@ -10,7 +10,6 @@ namespace AxOposLineDisplay_1_11_Lib
     [AxHost.Clsid("{ccb90102-b81e-11d2-ab74-0040054c3719}")]
     public class AxOPOSLineDisplay : AxHost {
 
-        AxOPOSLineDisplayEventMulticaster eventMulticaster;
         AxHost.ConnectionPointCookie cookie;
 
         public AxOPOSLineDisplay() : base("ccb90102-b81e-11d2-ab74-0040054c3719") {
@@ -32,8 +31,7 @@ namespace AxOposLineDisplay_1_11_Lib
         }
 
         protected override void CreateSink() {
-            eventMulticaster = new AxOPOSLineDisplayEventMulticaster(this);
-            cookie = new AxHost.ConnectionPointCookie(GetOcx(), eventMulticaster, typeof(_IOPOSLineDisplayEvents));
+            cookie = new AxHost.ConnectionPointCookie(GetOcx(), new AxOPOSLineDisplayEventMulticaster(this), typeof(_IOPOSLineDisplayEvents));
         }
 
         protected override void DetachSink() {
