@@ -42,6 +42,7 @@ cboComport_Change_Error:
         Dim j As Short
         Dim offset As Integer
         Dim n1 As String
+        Dim deadline As Date
 
         Try
             txtGet.Text = ""
@@ -60,8 +61,10 @@ cboComport_Change_Error:
 
             sp.Write(buf, 0, 4)
 
-            'Wait until the Receive Buffer is fully loaded.
+            'Wait until the Receive Buffer is fully loaded, or fail after two seconds.
+            deadline = Now.AddSeconds(2)
             Do Until (sp.BytesToRead >= &H29)
+                If Now > deadline Then Throw New TimeoutException()
             Loop
 
             'Reading the Received  Buffer
@@ -100,7 +103,7 @@ cboComport_Change_Error:
 
     Private Sub cmdSend_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSend.Click
         Dim i As Integer
-        Dim WCmd(&H80) As Byte
+        Dim WCmd(Len(txtSend.Text)) As Byte
         Dim n1 As Integer
         Dim n As String()
 

@@ -79,6 +79,33 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub GetShowsATimeoutWhenTheReaderDoesNotAnswer()
+        Dim reader = StartReader("COM1", "Card 1")
+        Process.Start("kill", "-STOP " & reader.Id).WaitForExit()
+        ' Should Get still be waiting after ten seconds, the reader answers and no box is shown.
+        Dim answerLate As New Timer(Sub() Process.Start("kill", "-CONT " & reader.Id), Nothing, 10000, Timeout.Infinite)
+        Dim shown As String = Nothing
+        Dim closeBox As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler closeBox.Tick,
+            Sub()
+                For Each box As Windows.Forms.Form In Windows.Forms.Application.OpenForms
+                    If box IsNot form Then
+                        shown = String.Concat(From field In box.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                              Select TryCast(field.GetValue(box), String))
+                        box.Close()
+                        Return
+                    End If
+                Next
+            End Sub
+        closeBox.Start()
+        form.cmdGet.PerformClick()
+        closeBox.Dispose()
+        answerLate.Dispose()
+        Assert.Contains("TimeoutException", shown)
+        Assert.Equal("", form.txtGet.Text)
+    End Sub
+
+    <Fact>
     Public Sub ChoosingAnotherPortSendsToIt()
         Dim first = StartReader("COM1")
         Dim second = StartReader("COM2")
