@@ -40,8 +40,7 @@ cboComport_Change_Error:
         Dim buf(256) As Byte
         Dim i As Integer
         Dim j As Short
-        Dim offset As Integer
-        Dim n1 As String
+        Dim received As String
         Dim deadline As Date
 
         Try
@@ -70,27 +69,26 @@ cboComport_Change_Error:
             'Reading the Received  Buffer
             i = sp.BytesToRead
             If i > 0 Then
-                n1 = ""
-                ' offset is never assigned, so the reply is read into buf from index 0.
-                sp.Read(buf, offset, i)
+                received = ""
+                sp.Read(buf, 0, i)
                 If CheckBox1.Checked Then
                     ' if Bynaly check box = True, displaying the Received buff ersin decimal on Text Get Ariea
                     For j = 0 To i - 1
                         ' Each byte gets a "%" prefix, the same format Send reads when the box is
                         ' checked. For example, bytes 59 and 0 show as "%59%0".
-                        n1 = n1 & "%" & CStr(buf(j))
+                        received = received & "%" & CStr(buf(j))
                     Next j
-                    txtGet.Text = n1
+                    txtGet.Text = received
                 Else
                     ' if Bynaly check box = False, displaying the buffers in ASCII on Text Get Ariea
                     For j = 0 To i - 1
                         ' Only bytes 0x20 to 0x7E and 0xA0 to 0xDF are shown; others are dropped,
                         ' so the text can be shorter than the byte count.
                         If ((buf(j) >= &H20 And buf(j) < &H7F) Or (buf(j) >= &HA0 And buf(j) <= &HDF)) Then
-                            n1 = n1 & Chr(buf(j))
+                            received = received & Chr(buf(j))
                         End If
                     Next j
-                    txtGet.Text = n1
+                    txtGet.Text = received
                 End If
             End If
 
@@ -105,7 +103,7 @@ cboComport_Change_Error:
         Dim i As Integer
         Dim WCmd(Len(txtSend.Text)) As Byte
         Dim n1 As Integer
-        Dim n As String()
+        Dim values As String()
 
         Try
             'Port Open
@@ -116,15 +114,15 @@ cboComport_Change_Error:
 
             'If Check Box1 is True, converting string to decimal that user input in txtSend, then send out 
             If CheckBox1.Checked = True Then
-                n = Split(txtSend.Text, "%")
+                values = Split(txtSend.Text, "%")
                 i = 0
-                For n1 = 0 To UBound(n)
+                For n1 = 0 To UBound(values)
                     'if n1 string is empty, to do nothing
-                    If n(n1) <> "" Then
+                    If values(n1) <> "" Then
                         ' Val reads the leading number of each piece, so "%4%1%84" gives bytes 4,
                         ' 1, 84. Values outside 0 to 255 make CByte throw, and the error is shown
                         ' by the catch below.
-                        WCmd(i) = CByte(Val(n(n1)))
+                        WCmd(i) = CByte(Val(values(n1)))
                         'counter up
                         i = i + 1
                     End If
