@@ -14,7 +14,7 @@ Module OposX
     '
     '       The OPOS result code is passed to ResultCodeDescription().
     '       The textual OPOS constant is returned to the caller. For
-    '       example, if OposESuccess is passed to ResultCodeDescription(),
+    '       example, if OPOS_SUCCESS is passed to ResultCodeDescription(),
     '       "OposSuccess" is returned.
     ' ------------------------------------------------------------------------
     Public Function ResultCodeDescription(ByVal i_lResultCode As Object) As String
